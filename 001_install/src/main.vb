@@ -170,7 +170,7 @@ Public Class main
         ' 44 before the purge calls. The bar is forced to 100 at the end.
         ProgressBar1.value = 10
 
-        If skip_assoc.Checked Then 'Work in progress
+        If Not skip_assoc.Checked Then
 
             ' Opened writable and deleted as a whole tree before the new command key is written.
             If Not My.Computer.Registry.ClassesRoot.OpenSubKey("Arma File", True) Is Nothing Then

@@ -5,7 +5,6 @@ Imports Microsoft.VisualBasic.FileIO
 ''' </summary>
 Public Class main
     Private Shared MessageBox
-    Private Shared Color
     Private Shared fileType
     Private Shared Property MessageBoxButtons
     Private Shared Property MessageBoxIcon
