@@ -71,7 +71,7 @@ Public Class InstallerTests
         Assert.True(main.checkFileAssoc(".sqm"))
         Assert.False(main.checkFileAssoc(".xml") OrElse main.checkFileAssoc(".sqf"))
         Assert.Equal(Color.DarkGreen, window.sqm.ForeColor)
-        Assert.Equal(env.vars.poseidonExePath & " ""%l"" ", Registry.GetValue("HKEY_CLASSES_ROOT\BIStudio Script\shell\open\command", "", Nothing))
+        Assert.Equal("""" & env.vars.poseidonExePath & """ ""%l"" ", Registry.GetValue("HKEY_CLASSES_ROOT\BIStudio Script\shell\open\command", "", Nothing))
         Assert.Equal("0.1", main.getCurrentVersion())
         Assert.False(File.Exists(cache) OrElse File.Exists(compiled))
         Assert.Equal("0.1", File.ReadAllText(Path.Combine(Folder, "version")))

@@ -178,7 +178,7 @@ Public Class main
             End If
 
             'Associate file to CPP editor
-            My.Computer.Registry.ClassesRoot.CreateSubKey("BIStudio Script\shell\open\command").SetValue("", poseidonExePath & " ""%l"" ", Microsoft.Win32.RegistryValueKind.String)
+            My.Computer.Registry.ClassesRoot.CreateSubKey("BIStudio Script\shell\open\command").SetValue("", """" & poseidonExePath & """ ""%l"" ", Microsoft.Win32.RegistryValueKind.String)
 
             Dim fileType() As Object = {sqm, sqf, sqs, ext, cpp, hpp, h, cfg, xml, rpt, bio2s}
             For Each ft In fileType

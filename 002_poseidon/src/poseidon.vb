@@ -47,7 +47,7 @@ Public Class main
             Console.Write(proc.ProcessName)
             If MsgBox("Recommended action: terminate " & proc.ProcessName & "?", MsgBoxStyle.YesNo, "Terminate?") = MsgBoxResult.Yes Then
                 proc.Kill()
-            Else : processKillError = False
+            Else : processKillError = True
             End If
         Next
         Return processKillError
