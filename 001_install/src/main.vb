@@ -4,14 +4,11 @@ Public Class main
     'Application settings
     Dim assocAll As Boolean = FALSE
     Dim currentPath = poseidon.env.vars.poseidonPath
-    Dim poseidonPath As String = poseidon.env.vars.poseidonPath
     Dim poseidonExePath As String = poseidon.env.vars.poseidonExePath
     Dim AppCurrentVersion As String = "Undefined"
     Dim AppCurrentPath As String = AppCurrentVersion 'Same value but different Datasource
     Const poseidon_URL = "http://tools.example"
     Const poseidon_biki = "https://community.bistudio.com/wiki/Poseidon_Tools"
-    Dim purge As Process
-    Dim fileTypeList
 
     'Buttons initialization
     Private Sub btn_about_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

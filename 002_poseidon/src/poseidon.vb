@@ -4,11 +4,6 @@ Imports Microsoft.VisualBasic.FileIO
 ''' Members of this class are Shared; it holds no per-instance state.
 ''' </summary>
 Public Class main
-    Private Shared MessageBox
-    Private Shared fileType
-    Private Shared Property MessageBoxButtons
-    Private Shared Property MessageBoxIcon
-
     ''' <summary>
     ''' Every path is checked before returning, so the user sees one message for each missing item
     ''' rather than only the first.
@@ -38,7 +33,6 @@ Public Class main
     End Function
 
     Public Shared Function killPoseidon() As Boolean
-        Dim poseidonProc() As String = New String() {"poseidon", "poseidon.exe", "poseidonTools", "poseidonTools.exe"}
         Dim processKillError As Boolean = False
         ' GetProcessesByName takes the name without ".exe". Each match is killed only after the
         ' user answers Yes.
