@@ -10,14 +10,14 @@ Public Class main
     ''' </summary>
     Public Shared Function mandatory() As Boolean
         'check if env is complete to suport poseidon
-        Dim helloms() As String = New String() {env.vars.poseidonExePath, _
-                                              env.vars.poseidonPath & "\poseidon.dll", _
-                                              env.vars.poseidonPath & "\restoreDefault.exe"}
+        Dim files() As String = New String() {env.vars.poseidonExePath, _
+                                            env.vars.poseidonPath & "\poseidon.dll", _
+                                            env.vars.poseidonPath & "\restoreDefault.exe"}
         Dim folders() As String = New String() {env.vars.poseidonPath & "\Data\Packages", _
                                                env.vars.poseidonPath & "\Docs & Licences", _
                                                env.vars.poseidonPath & "\Extra"}
         mandatory = True
-        For Each file In helloms
+        For Each file In files
             If Not System.IO.File.Exists(file) Then
                 MsgBox("Cannot proceed, missing file: " & file, MsgBoxStyle.Critical, "Critical error")
                 mandatory = False
@@ -36,8 +36,8 @@ Public Class main
         Dim processKillError As Boolean = False
         ' GetProcessesByName takes the name without ".exe". Each match is killed only after the
         ' user answers Yes.
-        Dim p() As Process = Process.GetProcessesByName("poseidon")
-        For Each proc In p
+        Dim poseidons() As Process = Process.GetProcessesByName("poseidon")
+        For Each proc In poseidons
             Console.Write(proc.ProcessName)
             If MsgBox("Recommended action: terminate " & proc.ProcessName & "?", MsgBoxStyle.YesNo, "Terminate?") = MsgBoxResult.Yes Then
                 proc.Kill()
@@ -58,14 +58,14 @@ Public Class main
     End Function
 
     Public Shared Sub runOther(ByVal applicationExePath As String)
-        Dim sii As ProcessStartInfo = New ProcessStartInfo
+        Dim startInfo As ProcessStartInfo = New ProcessStartInfo
         ' The existence check means a missing file shows a message instead of Process.Start
         ' throwing.
         If System.IO.File.Exists(applicationExePath) Then
-            sii.Arguments = ""
-            sii.FileName = "" & applicationExePath & ""
+            startInfo.Arguments = ""
+            startInfo.FileName = "" & applicationExePath & ""
             Console.WriteLine(applicationExePath)
-            Process.Start(sii)
+            Process.Start(startInfo)
         Else
             MsgBox("Cannot proceed: " & applicationExePath & " executable is missing", MsgBoxStyle.Critical, "Critical error")
         End If
@@ -160,23 +160,23 @@ Public Class main
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Selrovel Interactive\Poseidon Tools", "path", env.vars.poseidonPath)
     End Sub
 
-    Public Shared Sub purgeCache(Optional ByVal [bool] As Boolean = False, Optional ByRef progressBar As Object = Nothing)
+    Public Shared Sub purgeCache(Optional ByVal updateProgressBar As Boolean = False, Optional ByRef progressBar As Object = Nothing)
         For Each foundFile In My.Computer.FileSystem.GetFiles(env.vars.poseidonPath, FileIO.SearchOption.SearchAllSubDirectories, "*.cache")
             ' Files go to the Recycle Bin, so disk space is only freed once it is emptied.
             ' Cancelling the error dialog throws.
             My.Computer.FileSystem.DeleteFile(foundFile, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, _
                                       Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
-            ' progressBar is touched only when [bool] is True. Each file adds 0.25.
-            If [bool] = True Then progressBar.value += 0.25
+            ' progressBar is touched only when updateProgressBar is True. Each file adds 0.25.
+            If updateProgressBar = True Then progressBar.value += 0.25
             Console.WriteLine("removed: " & foundFile)
         Next
     End Sub
 
-    Public Shared Sub purgeCompiled(Optional ByVal [bool] As Boolean = False, Optional ByRef progressBar As Object = Nothing)
+    Public Shared Sub purgeCompiled(Optional ByVal updateProgressBar As Boolean = False, Optional ByRef progressBar As Object = Nothing)
         For Each foundFile In My.Computer.FileSystem.GetFiles(env.vars.poseidonPath, FileIO.SearchOption.SearchAllSubDirectories, "*.pyc")
             My.Computer.FileSystem.DeleteFile(foundFile, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, _
                                       Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
-            If [bool] = True Then progressBar.value += 0.25
+            If updateProgressBar = True Then progressBar.value += 0.25
             Console.WriteLine("removed: " & foundFile)
         Next
     End Sub
