@@ -110,7 +110,7 @@ Public Class main
         'Select All
         If assocAll = FALSE Then
             For Each ft In fileType
-                ft.CheckState = 1
+                ft.CheckState = CheckState.Checked
             Next
             btn_assoc_all.Text = "Deselect All"
             assocAll = True
@@ -118,7 +118,7 @@ Public Class main
         Else
 
             For Each ft In fileType
-                ft.CheckState = 0
+                ft.CheckState = CheckState.Unchecked
             Next
             btn_assoc_all.Text = "Select All"
             assocAll = FALSE
@@ -126,17 +126,16 @@ Public Class main
     End Sub
 
     ''' <summary>
-    ''' The box's Text, for example ".sqm", is the extension checked. CheckState 1 and 0 mean
-    ''' Checked and Unchecked.
+    ''' The box's Text, for example ".sqm", is the extension checked.
     ''' </summary>
     Private Sub checkAssoc(ByVal fileType)
 
         If poseidon.main.checkFileAssoc(fileType.Text) Then
             fileType.ForeColor = Color.DarkGreen
-            fileType.checkState = 1
+            fileType.checkState = CheckState.Checked
         Else
             fileType.ForeColor = Color.DarkRed
-            fileType.checkState = 0
+            fileType.checkState = CheckState.Unchecked
         End If
 
     End Sub

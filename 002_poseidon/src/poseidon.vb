@@ -142,9 +142,9 @@ Public Class main
     ''' fileType is late-bound. It must expose checkState, Text and ForeColor.
     ''' </summary>
     Public Shared Sub makeFileAssoc(ByVal fileType)
-        ' A checkState of 1 writes the association. Otherwise it is removed only in the ForeColor
+        ' A checked box writes the association. Otherwise it is removed only in the ForeColor
         ' branch.
-        If fileType.checkState = 1 Then
+        If fileType.checkState = CheckState.Checked Then
             My.Computer.Registry.ClassesRoot.CreateSubKey(fileType.Text).SetValue("", "BIStudio Script", Microsoft.Win32.RegistryValueKind.String)
         ElseIf fileType.ForeColor = Color.DarkGreen Then
             ' False means a key that is already gone does not raise an error.
