@@ -48,9 +48,7 @@ Public Class main
     End Function
 
     Public Shared Function runPoseidon() As Boolean
-        Dim questionrun As MsgBoxResult
-        questionrun = MsgBox("Do you want to start Poseidon now?", MsgBoxStyle.YesNo, "INSTALLATION DONE OR UPDATED")
-        If questionrun = MsgBoxResult.Yes Then
+        If MsgBox("Do you want to start Poseidon now?", MsgBoxStyle.YesNo, "INSTALLATION DONE OR UPDATED") = MsgBoxResult.Yes Then
             Process.Start(env.vars.poseidonExePath)
             Return True
         Else : Return False
@@ -63,7 +61,7 @@ Public Class main
         ' throwing.
         If System.IO.File.Exists(applicationExePath) Then
             startInfo.Arguments = ""
-            startInfo.FileName = "" & applicationExePath & ""
+            startInfo.FileName = applicationExePath
             Console.WriteLine(applicationExePath)
             Process.Start(startInfo)
         Else
@@ -94,12 +92,10 @@ Public Class main
     End Function
 
     Public Shared Function isUpdateNeeded(ByVal targetVersion As String) As Boolean
-        Dim currentVersion As String
         Dim updateNeeded As Boolean = False
-        currentVersion = getCurrentVersion()
         ' This is plain inequality, not ordering. "1.2" against "1.10" counts as needing an
         ' update. With no stored version, "Undefined" differs from any real target.
-        If currentVersion <> targetVersion Then updateNeeded = True
+        If getCurrentVersion() <> targetVersion Then updateNeeded = True
         Return updateNeeded
     End Function
 
